@@ -39,7 +39,7 @@ Public Class PopTester
             Exit Sub
         End If
 
-        RslText = Pop3Test(TxtPopServer.Text, TxtPopPort.Text, TxtPopUser.Text, TxtPopPasswd.Text)
+        RslText = RslText & Pop3Test(TxtPopServer.Text, TxtPopPort.Text, TxtPopUser.Text, TxtPopPasswd.Text)
 
         TxtRsl.AppendText(RslText & Environment.NewLine & Environment.NewLine)
         TxtRsl.ScrollToCaret()

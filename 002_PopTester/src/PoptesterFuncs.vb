@@ -232,4 +232,16 @@ Public Class PoptesterFuncs
 
     End Sub
 
+    ''' <summary>
+    ''' Asks for a file name and writes the log there as plain text. Cancel writes nothing.
+    ''' </summary>
+    Public Shared Sub SaveLogToFile(ByVal Text As String)
+        Dim SaveDialog As New SaveFileDialog
+        SaveDialog.Filter = "Text files (*.txt)|*.txt|All files (*.*)|*.*"
+        SaveDialog.FileName = "log.txt"
+        If SaveDialog.ShowDialog = DialogResult.OK Then
+            System.IO.File.WriteAllText(SaveDialog.FileName, Text)
+        End If
+    End Sub
+
 End Class
