@@ -1,0 +1,16 @@
+Public Class CopyAddressTests
+
+    <Theory>
+    <InlineData("jane@example.com", "mail.example.com", "jane@example.com")>
+    <InlineData("1234", "mail.example.com", "1234@mail.example.com")>
+    <InlineData("jane", "example.com", "jane@example.com")>
+    <InlineData("jane", "mail.example.com", "jane@example.com")>
+    <InlineData("jane", "example.co.uk", "jane@example.co.uk")>
+    <InlineData("jane", "pop.mail.example.com", "jane@mail.example.com")>
+    Public Sub BuildsTheToAddressFromThePop3Details(User As String, Server As String, Expected As String)
+        Dim CopyTo As String = ""
+        CopyAddress(User, Server, CopyTo)
+        Assert.Equal(Expected, CopyTo)
+    End Sub
+
+End Class

@@ -1,0 +1,116 @@
+''' <summary>
+''' The PopTester window and its dialogs, driven through their own controls as a user would.
+''' </summary>
+Public Class FormTests
+
+    <Fact>
+    Public Sub TheLogSavedAtCloseIsLoadedAtTheNextStart()
+        Dim First As New PopTester.PopTester
+        First.Show()
+        First.TxtRsl.Text = "Connection sucessful 3 messages on the server."
+        First.Close()
+
+        Dim Second As New PopTester.PopTester
+        Second.Show()
+        Assert.Equal("Connection sucessful 3 messages on the server.", Second.TxtRsl.Text.TrimEnd())
+        Second.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TestPop3FillsABlankPortAndLogsIt()
+        Dim Window As New PopTester.PopTester
+        Window.Show()
+        Window.TxtRsl.Clear()
+        Window.TxtPopServer.Text = "127.0.0.1"
+        Window.TxtPopPort.Text = ""
+        Window.TxtPopUser.Text = "test"
+        Window.BtnPop3Connect.PerformClick()
+
+        Assert.Equal("110", Window.TxtPopPort.Text)
+        Assert.Equal("** POP3 port blank - setting to default of port 110", Window.TxtRsl.Lines(0))
+        Assert.Equal("Connecting to 127.0.0.1.", Window.TxtRsl.Lines(1))
+        Assert.StartsWith("Connection failed: ", Window.TxtRsl.Lines(2))
+        Window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GenerateAddressFillsTheToBox()
+        Dim Window As New PopTester.PopTester
+        Window.Show()
+        Window.TabControl1.SelectedTab = Window.TabPage2
+        Window.TxtPopUser.Text = "jane"
+        Window.TxtPopServer.Text = "mail.example.com"
+        Window.GenerateFromPopDetailsBtn.PerformClick()
+        Assert.Equal("jane@example.com", Window.TxtSmtpAddress.Text)
+        Window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TestSMTPWithMXLookupSendsToTheMailServerOfTheDomain()
+        Dim Window As New PopTester.PopTester
+        Window.Show()
+        Window.TxtRsl.Clear()
+        Window.TabControl1.SelectedTab = Window.TabPage3
+        Window.CheckBox2.Checked = True
+        Window.TxtDNSServer.Text = "127.0.0.1"
+        Window.TabControl1.SelectedTab = Window.TabPage2
+        Window.CheckBox1.Checked = True
+        Try
+            Assert.True(Window.TxtSmtpServer.ReadOnly)
+            Dim ToAddress As String = "mx-" & Guid.NewGuid().ToString("N") & "@example.test"
+            Window.TxtSmtpAddress.Text = ToAddress
+            Window.BtnSMTPSend.PerformClick()
+            Assert.Contains("Connecting to localhost.", Window.TxtRsl.Text)
+            Assert.NotNull(Hosts.Received(25, ToAddress))
+
+            ' The DNS host knows no MX record for localhost, so the domain itself is used.
+            Window.TxtRsl.Clear()
+            Dim NoMXAddress As String = "nomx-" & Guid.NewGuid().ToString("N") & "@localhost"
+            Window.TxtSmtpAddress.Text = NoMXAddress
+            Window.BtnSMTPSend.PerformClick()
+            Assert.Equal({"Failed to find an MX record for the address provided.",
+                          "Attempting to use the A record for the domain. ",
+                          "Connecting to localhost."}, Window.TxtRsl.Lines.Take(3))
+            Assert.NotNull(Hosts.Received(25, NoMXAddress))
+        Finally
+            Window.CheckBox1.Checked = False
+            Window.CheckBox2.Checked = False
+            Window.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OptionsOKKeepsTheEditsAndCancelDropsThem()
+        Assert.Equal(DialogResult.OK, EditOptions("tester@example.test", "Edited subject", "Edited text ", "OK"))
+        Assert.Equal("tester@example.test", PopTester.My.Settings.FromAddress)
+        Assert.Equal("Edited subject", PopTester.My.Settings.FromSubject)
+        Assert.Equal("Edited text ", PopTester.My.Settings.FromMessage)
+
+        Assert.Equal(DialogResult.Cancel, EditOptions("dropped@example.test", "Dropped", "Dropped", "Cancel"))
+        Assert.Equal("tester@example.test", PopTester.My.Settings.FromAddress)
+        Assert.Equal("Edited subject", PopTester.My.Settings.FromSubject)
+        Assert.Equal("Edited text ", PopTester.My.Settings.FromMessage)
+    End Sub
+
+    Private Shared Function EditOptions(ByVal From As String, ByVal Subject As String, ByVal Message As String,
+                                        ByVal Button As String) As DialogResult
+        Dim Dialog As New PopTester.Options
+        AddHandler Dialog.Shown, Sub()
+                                     Dialog.TxtFromAddress.Text = From
+                                     Dialog.TxtFromSubject.Text = Subject
+                                     Dialog.TxtFromMessage.Text = Message
+                                     If Button = "OK" Then Dialog.OK_Button.PerformClick() Else Dialog.Cancel_Button.PerformClick()
+                                 End Sub
+        Return Dialog.ShowDialog()
+    End Function
+
+    <Fact>
+    Public Sub AboutShowsTheVersionAndCopyright()
+        Dim About As New PopTester.SplashScreen1
+        About.Show()
+        Assert.Equal("Version 1.02", About.Version.Text)
+        Assert.Equal("Copyright © 2008", About.Copyright.Text)
+        About.Close()
+    End Sub
+
+End Class
