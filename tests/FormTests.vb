@@ -4,11 +4,11 @@
 Public Class FormTests
 
     <Fact>
-    Public Sub TheLogSavedAtCloseIsLoadedAtTheNextStart()
+    Public Sub TheLogSavedAtExitIsLoadedAtTheNextStart()
         Dim First As New PopTester.PopTester
         First.Show()
         First.TxtRsl.Text = "Connection sucessful 3 messages on the server."
-        First.Close()
+        First.ExitToolStripMenuItem.PerformClick()
 
         Dim Second As New PopTester.PopTester
         Second.Show()

@@ -38,4 +38,7 @@ for port in 1110 1143 2525 25 53 8089; do
     done
     ss -ltn "sport = :$port" | grep -q LISTEN || { echo "nothing listens on port $port: see $dir/*.out" >&2; exit 1; }
 done
+for pid in $(cat "$dir/pids"); do
+    kill -0 "$pid" 2>/dev/null || { echo "a host did not start (port taken?): see $dir/*.out" >&2; exit 1; }
+done
 echo "hosts started in $dir"
