@@ -2,7 +2,10 @@ Public Class CopyAddressTests
 
     <Theory>
     <InlineData("jane@example.com", "mail.example.com", "jane@example.com")>
-    <InlineData("1234", "mail.example.com", "1234@mail.example.com")>
+    <InlineData("jane", "127.0.0.1", "jane@127.0.0.1")>
+    <InlineData("j", "mail.example.com", "j@example.com")>
+    <InlineData("jane", "localhost", "jane@localhost")>
+    <InlineData("jane", "mail.example.info", "jane@example.info")>
     <InlineData("jane", "example.com", "jane@example.com")>
     <InlineData("jane", "mail.example.com", "jane@example.com")>
     <InlineData("jane", "example.co.uk", "jane@example.co.uk")>

@@ -17,7 +17,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub TestPop3FillsABlankPortAndLogsIt()
+    Public Sub TestPop3AndIMAPFillABlankPortAndLogIt()
         Dim Window As New PopTester.PopTester
         Window.Show()
         Window.TxtRsl.Clear()
@@ -30,8 +30,54 @@ Public Class FormTests
         Assert.Equal("** POP3 port blank - setting to default of port 110", Window.TxtRsl.Lines(0))
         Assert.Equal("Connecting to 127.0.0.1.", Window.TxtRsl.Lines(1))
         Assert.StartsWith("Connection failed: ", Window.TxtRsl.Lines(2))
+
+        Window.TxtRsl.Clear()
+        Window.TxtIMAPPort.Text = ""
+        Window.Button1.PerformClick()
+        Assert.Equal("143", Window.TxtIMAPPort.Text)
+        Assert.Equal("** IMAP port blank - setting to default of port 143", Window.TxtRsl.Lines(0))
+        Assert.Equal("Connecting to 127.0.0.1.", Window.TxtRsl.Lines(1))
+        Assert.StartsWith("Connection failed: ", Window.TxtRsl.Lines(2))
         Window.Close()
     End Sub
+
+    <Fact>
+    Public Sub APortThatIsNoNumberShowsAnErrorBox()
+        Dim Window As New PopTester.PopTester
+        Window.Show()
+        Window.TxtRsl.Clear()
+        Window.TxtPopServer.Text = "127.0.0.1"
+        Window.TxtPopUser.Text = "test"
+        Window.TxtSmtpServer.Text = "127.0.0.1"
+        Window.TxtSmtpAddress.Text = "jane@example.test"
+        For Each Test In {(Window.TxtPopPort, Window.BtnPop3Connect), (Window.TxtIMAPPort, Window.Button1),
+                          (Window.TxtSmtpPort, Window.BtnSMTPSend)}
+            Window.TabControl1.SelectedTab = Test.Item2.Parent
+            Test.Item1.Text = "abc"
+            Assert.Equal("Error!", ErrorBoxShownBy(Test.Item2))
+            Assert.Equal(Cursors.Arrow, Window.Cursor)
+        Next
+        Assert.Equal("", Window.TxtRsl.Text)
+        Window.Close()
+    End Sub
+
+    ''' <summary>Clicks Button, closes the message box that it shows and returns the box's title.</summary>
+    Private Shared Function ErrorBoxShownBy(ByVal Button As Button) As String
+        Dim Title As String = Nothing
+        Dim Closer As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler Closer.Tick, Sub()
+                                    For Each Box As Form In Application.OpenForms
+                                        If Box.Modal Then
+                                            Title = Box.Text
+                                            Box.Close()
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+        Button.PerformClick()
+        Closer.Stop()
+        Return Title
+    End Function
 
     <Fact>
     Public Sub GenerateAddressFillsTheToBox()
@@ -72,6 +118,14 @@ Public Class FormTests
                           "Attempting to use the A record for the domain. ",
                           "Connecting to localhost."}, Window.TxtRsl.Lines.Take(3))
             Assert.NotNull(Hosts.Received(25, NoMXAddress))
+
+            ' A DNS server address that is mistyped fails the lookup, so the domain is used too.
+            Window.TxtRsl.Clear()
+            Window.TxtDNSServer.Text = "999.0.0.1"
+            Window.BtnSMTPSend.PerformClick()
+            Assert.Equal({"Failed to find an MX record for the address provided.",
+                          "Attempting to use the A record for the domain. ",
+                          "Connecting to localhost."}, Window.TxtRsl.Lines.Take(3))
         Finally
             Window.CheckBox1.Checked = False
             Window.CheckBox2.Checked = False
@@ -103,6 +157,19 @@ Public Class FormTests
                                  End Sub
         Return Dialog.ShowDialog()
     End Function
+
+    <Fact>
+    Public Sub SavedSettingsComeBackWithTheDefaultsLeftAsTheyWere()
+        Dim First As New PopTester.My.MySettings
+        Assert.Equal("poptester@localhost", First.FromAddress)
+        First.CustomDNSServer = "127.0.0.1"
+        First.Save()
+
+        Dim Second As New PopTester.My.MySettings
+        Assert.Equal("127.0.0.1", Second.CustomDNSServer)
+        Assert.Equal("poptester@localhost", Second.FromAddress)
+        Assert.Equal("PopTester test message", Second.FromSubject)
+    End Sub
 
     <Fact>
     Public Sub AboutShowsTheVersionAndCopyright()

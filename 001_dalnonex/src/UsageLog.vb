@@ -69,10 +69,11 @@ Public Class UsageLog
         r.Method = "POST"
         r.ContentType = "application/x-www-form-urlencoded"
         r.ContentLength = buff.Length
-        Dim s As System.IO.Stream = r.GetRequestStream
-        Console.WriteLine(enc.GetString(buff, 0, buff.Length))
-        s.Write(buff, 0, buff.Length)
-        s.Close()
+        Using s As System.IO.Stream = r.GetRequestStream
+            Console.WriteLine(enc.GetString(buff, 0, buff.Length))
+            s.Write(buff, 0, buff.Length)
+        End Using
+        r.GetResponse().Close()
     End Sub
 
 End Class

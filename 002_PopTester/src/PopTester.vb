@@ -8,8 +8,7 @@ Imports nsoftware.IPWorks
 Public Class PopTester
 
     ''' <summary>
-    ''' Result text for the current test. The POP3 and SMTP handlers clear it first; the IMAP
-    ''' handler replaces it with the test result.
+    ''' Result text for the current test. Each test handler clears it first.
     ''' </summary>
     Dim RslText As String
 
@@ -30,6 +29,13 @@ Public Class PopTester
         If TxtPopPort.Text.Length < 1 Then
             TxtPopPort.Text = "110"
             RslText = RslText & "** POP3 port blank - setting to default of port 110" & Environment.NewLine
+        End If
+
+        If Not IsNumeric(TxtPopPort.Text) Then
+            MessageBox.Show("Invalid POP3 port", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            TxtPopPort.Focus()
+            Cursor = Cursors.Arrow
+            Exit Sub
         End If
 
         If TxtPopUser.Text.Length < 1 Then
@@ -64,7 +70,11 @@ Public Class PopTester
             Dim MxResolver As New nsoftware.IPWorks.Mx
             ' Without CustomDNS the component's own resolver is used.
             If My.Settings.CustomDNS Then MxResolver.DNSServer = My.Settings.CustomDNSServer
-            MxResolver.Resolve(toaddress)
+            Try
+                MxResolver.Resolve(toaddress)
+            Catch ex As IPWorksMxException
+                ' A failed lookup leaves MailServer empty, so the A record is tried below.
+            End Try
             server = MxResolver.MailServer
             ' MX delivery always uses port 25, whatever TxtSmtpPort holds.
             port = 25
@@ -73,6 +83,13 @@ Public Class PopTester
                 RslText = RslText & "Attempting to use the A record for the domain. " & vbCrLf
                 server = TxtSmtpAddress.Text.Substring(TxtSmtpAddress.Text.IndexOf("@") + 1)
             End If
+        End If
+
+        If Not IsNumeric(port) Then
+            MessageBox.Show("Invalid SMTP port", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            TxtSmtpPort.Focus()
+            Cursor = Cursors.Arrow
+            Exit Sub
         End If
 
         If SMTPAuth.Checked Then
@@ -107,9 +124,10 @@ Public Class PopTester
     End Sub
 
     Private Sub PopTester_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' HelpProvider1.HelpNamespace is read from this setting in InitializeComponent, which runs
-        ' before Load.
+        ' HelpProvider1.HelpNamespace was read from this setting in InitializeComponent, which runs
+        ' before Load, so it takes the new path here.
         My.Settings.HelpLocation = Environment.CurrentDirectory & "\poptester help.chm"
+        HelpProvider1.HelpNamespace = My.Settings.HelpLocation
         ' Reloads the log that FormClosed saved, so results carry over between sessions as plain
         ' text with no formatting.
         If File.Exists(Application.LocalUserAppDataPath & "\log.txt") Then _
@@ -144,6 +162,7 @@ Public Class PopTester
     ''' </summary>
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Cursor = Cursors.WaitCursor
+        RslText = ""
 
         'simple checks
         If TxtPopServer.Text.Length < 1 Then
@@ -158,6 +177,13 @@ Public Class PopTester
             RslText = RslText & "** IMAP port blank - setting to default of port 143" & Environment.NewLine
         End If
 
+        If Not IsNumeric(TxtIMAPPort.Text) Then
+            MessageBox.Show("Invalid IMAP port", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            TxtIMAPPort.Focus()
+            Cursor = Cursors.Arrow
+            Exit Sub
+        End If
+
         If TxtPopUser.Text.Length < 1 Then
             MessageBox.Show("No Username", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TxtPopUser.Focus()
@@ -165,9 +191,8 @@ Public Class PopTester
             Exit Sub
         End If
 
-        ' Only the IMAP port is converted with CInt, which raises an exception on non-numeric
-        ' text. POP3 and SMTP pass the port as text.
-        RslText = IMAPTest(TxtPopServer.Text, CInt(TxtIMAPPort.Text), TxtPopUser.Text, TxtPopPasswd.Text)
+        ' Only the IMAP port is converted with CInt here. POP3 and SMTP pass the port as text.
+        RslText = RslText & IMAPTest(TxtPopServer.Text, CInt(TxtIMAPPort.Text), TxtPopUser.Text, TxtPopPasswd.Text)
 
         TxtRsl.AppendText(RslText & Environment.NewLine & Environment.NewLine)
         TxtRsl.ScrollToCaret()

@@ -55,6 +55,7 @@ Public Class PoptesterFuncs
                 sb += "Send message failed: " & ex.Message & vbNewLine
             End Try
         End If
+        nSmtp.Dispose()
         Return sb
     End Function
     ''' <summary>
@@ -87,6 +88,7 @@ Public Class PoptesterFuncs
                 sb += "Send message failed: " & ex.Message & vbNewLine
             End Try
         End If
+        nSmtp.Dispose()
         Return sb
     End Function
     Public Shared Function IMAPTest(ByVal Server As String, ByVal Port As Integer,
@@ -117,15 +119,15 @@ Public Class PoptesterFuncs
 
     End Function
     ''' <summary>
-    ''' Index 0 is never checked, and every later character must be a digit or a dot. Text shorter
-    ''' than two characters makes Substring throw.
+    ''' Index 0 is never checked, and every later character must be a digit or a dot, so text
+    ''' shorter than two characters counts as an IP address.
     ''' </summary>
     Public Shared Function IsIP(ByVal Text As String) As Boolean
         Dim strPart As String
         Dim bResult As Boolean = True
         Dim intCount As Integer = 1
 
-        Do
+        Do While intCount < Text.Length
             strPart = Text.Substring(intCount, 1)
 
             If Not IsNumeric(strPart) Then
@@ -135,15 +137,15 @@ Public Class PoptesterFuncs
             End If
 
             intCount += 1
-        Loop Until intCount = Text.Length
+        Loop
 
         Return bResult
 
     End Function
     ''' <summary>
-    ''' Each pass drops everything up to the first dot and counts one, while four or more characters
-    ''' remain. For example, "mail.example.com" goes to "example.com" and then "com", which returns
-    ''' 2.
+    ''' Each pass drops everything up to the first dot and counts one, while a dot was found and four
+    ''' or more characters remain. For example, "mail.example.com" goes to "example.com" and then
+    ''' "com", which returns 2.
     ''' </summary>
     Public Shared Function GetDotCount(ByVal Server As String) As Integer
         Dim Text As String = Server
@@ -155,10 +157,9 @@ Public Class PoptesterFuncs
             Text = Text.Substring(nPos)
             nCount += 1
             nLoopCount += 1
-        Loop While Text.Length >= 4 And Not nLoopCount = 100
+        Loop While Text.Length >= 4 And nPos > 0 And Not nLoopCount = 100
 
-        ' A remaining part with no dot that is four or more characters long never shrinks, so it
-        ' ends here.
+        ' Only a name with about a hundred dots or more ends here.
         If nLoopCount = 100 Then
             Throw New Exception("Unrecognisable domain name")
         End If
@@ -175,7 +176,7 @@ Public Class PoptesterFuncs
             CopyTo = CopyAddress
         Else
 
-            Select Case IsIP(CopyAddress)
+            Select Case IsIP(CopyServer)
                 Case True
                     CopyTo = CopyAddress & "@" & CopyServer
                 Case False

@@ -23,3 +23,11 @@ Public Class IPWorksSmtpException
         MyBase.New(Message, Cause)
     End Sub
 End Class
+
+Public Class IPWorksMxException
+    Inherits Exception
+
+    Public Sub New(ByVal Message As String, ByVal Cause As Exception)
+        MyBase.New(Message, Cause)
+    End Sub
+End Class

@@ -47,6 +47,12 @@ Public MustInherit Class MailComponent
         Run(Sub() Client.Disconnect(True))
     End Sub
 
+    ''' <summary>Closes a connection that is still open, without logging out.</summary>
+    Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
+        If Disposing Then Client.Dispose()
+        MyBase.Dispose(Disposing)
+    End Sub
+
     Protected Sub Run(ByVal Action As Action)
         Try
             Action()

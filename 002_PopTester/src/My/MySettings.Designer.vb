@@ -127,6 +127,16 @@ Namespace My
                 Return CType(Me("Copywrite"), String)
             End Get
         End Property
+
+        ''' <summary>
+        ''' Mono saves a setting that still holds its default as an empty value, which the next start
+        ''' reads in place of the default. Assigning each value to itself has it saved as it is.
+        ''' </summary>
+        Private Sub MySettings_SettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each Value As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                Value.PropertyValue = Value.PropertyValue
+            Next
+        End Sub
     End Class
 End Namespace
 
