@@ -33,7 +33,7 @@ Public Class FormTests
 
         Window.TxtRsl.Clear()
         Window.TxtIMAPPort.Text = ""
-        Window.Button1.PerformClick()
+        Window.BtnIMAPConnect.PerformClick()
         Assert.Equal("143", Window.TxtIMAPPort.Text)
         Assert.Equal("** IMAP port blank - setting to default of port 143", Window.TxtRsl.Lines(0))
         Assert.Equal("Connecting to 127.0.0.1.", Window.TxtRsl.Lines(1))
@@ -50,7 +50,7 @@ Public Class FormTests
         Window.TxtPopUser.Text = "test"
         Window.TxtSmtpServer.Text = "127.0.0.1"
         Window.TxtSmtpAddress.Text = "jane@example.test"
-        For Each Test In {(Window.TxtPopPort, Window.BtnPop3Connect), (Window.TxtIMAPPort, Window.Button1),
+        For Each Test In {(Window.TxtPopPort, Window.BtnPop3Connect), (Window.TxtIMAPPort, Window.BtnIMAPConnect),
                           (Window.TxtSmtpPort, Window.BtnSMTPSend)}
             Window.TabControl1.SelectedTab = Test.Item2.Parent
             Test.Item1.Text = "abc"
@@ -97,10 +97,10 @@ Public Class FormTests
         Window.Show()
         Window.TxtRsl.Clear()
         Window.TabControl1.SelectedTab = Window.TabPage3
-        Window.CheckBox2.Checked = True
+        Window.ChkCustomDNS.Checked = True
         Window.TxtDNSServer.Text = "127.0.0.1"
         Window.TabControl1.SelectedTab = Window.TabPage2
-        Window.CheckBox1.Checked = True
+        Window.ChkDirectMX.Checked = True
         Try
             Assert.True(Window.TxtSmtpServer.ReadOnly)
             Dim ToAddress As String = "mx-" & Guid.NewGuid().ToString("N") & "@example.test"
@@ -127,8 +127,8 @@ Public Class FormTests
                           "Attempting to use the A record for the domain. ",
                           "Connecting to localhost."}, Window.TxtRsl.Lines.Take(3))
         Finally
-            Window.CheckBox1.Checked = False
-            Window.CheckBox2.Checked = False
+            Window.ChkDirectMX.Checked = False
+            Window.ChkCustomDNS.Checked = False
             Window.Close()
         End Try
     End Sub

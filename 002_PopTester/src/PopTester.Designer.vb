@@ -54,7 +54,7 @@ Partial Class PopTester
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
         Me.TabControl1 = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.BtnIMAPConnect = New System.Windows.Forms.Button
         Me.Label7 = New System.Windows.Forms.Label
         Me.TxtIMAPPort = New System.Windows.Forms.TextBox
         Me.Label6 = New System.Windows.Forms.Label
@@ -65,10 +65,10 @@ Partial Class PopTester
         Me.Label9 = New System.Windows.Forms.Label
         Me.TxtSMTPUser = New System.Windows.Forms.TextBox
         Me.GenerateFromPopDetailsBtn = New System.Windows.Forms.Button
-        Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.ChkDirectMX = New System.Windows.Forms.CheckBox
         Me.TabPage3 = New System.Windows.Forms.TabPage
         Me.TxtDNSServer = New System.Windows.Forms.TextBox
-        Me.CheckBox2 = New System.Windows.Forms.CheckBox
+        Me.ChkCustomDNS = New System.Windows.Forms.CheckBox
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
         Me.Imap1 = New nsoftware.IPWorks.Imap(Me.components)
@@ -346,7 +346,7 @@ Partial Class PopTester
         '
         'TabPage1
         '
-        Me.TabPage1.Controls.Add(Me.Button1)
+        Me.TabPage1.Controls.Add(Me.BtnIMAPConnect)
         Me.TabPage1.Controls.Add(Me.Label7)
         Me.TabPage1.Controls.Add(Me.TxtIMAPPort)
         Me.TabPage1.Controls.Add(Me.Label6)
@@ -366,15 +366,15 @@ Partial Class PopTester
         Me.TabPage1.Text = "POP3 / IMAP"
         Me.TabPage1.UseVisualStyleBackColor = True
         '
-        'Button1
+        'BtnIMAPConnect
         '
-        Me.Button1.Location = New System.Drawing.Point(166, 117)
-        Me.Button1.Name = "Button1"
-        Me.HelpProvider1.SetShowHelp(Me.Button1, True)
-        Me.Button1.Size = New System.Drawing.Size(60, 60)
-        Me.Button1.TabIndex = 11
-        Me.Button1.Text = "Test IMAP"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.BtnIMAPConnect.Location = New System.Drawing.Point(166, 117)
+        Me.BtnIMAPConnect.Name = "BtnIMAPConnect"
+        Me.HelpProvider1.SetShowHelp(Me.BtnIMAPConnect, True)
+        Me.BtnIMAPConnect.Size = New System.Drawing.Size(60, 60)
+        Me.BtnIMAPConnect.TabIndex = 11
+        Me.BtnIMAPConnect.Text = "Test IMAP"
+        Me.BtnIMAPConnect.UseVisualStyleBackColor = True
         '
         'Label7
         '
@@ -417,7 +417,7 @@ Partial Class PopTester
         Me.TabPage2.Controls.Add(Me.Label4)
         Me.TabPage2.Controls.Add(Me.Label5)
         Me.TabPage2.Controls.Add(Me.TxtSmtpAddress)
-        Me.TabPage2.Controls.Add(Me.CheckBox1)
+        Me.TabPage2.Controls.Add(Me.ChkDirectMX)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
@@ -483,22 +483,22 @@ Partial Class PopTester
         Me.ToolTip1.SetToolTip(Me.GenerateFromPopDetailsBtn, "Generate address from pop3 details")
         Me.GenerateFromPopDetailsBtn.UseVisualStyleBackColor = True
         '
-        'CheckBox1
+        'ChkDirectMX
         '
-        Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.Checked = My.MySettings.Default.DirectMX
-        Me.CheckBox1.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DirectMX", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.CheckBox1.Location = New System.Drawing.Point(8, 48)
-        Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(157, 30)
-        Me.CheckBox1.TabIndex = 24
-        Me.CheckBox1.Text = "Detect server automatically " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "using an MX lookup."
-        Me.CheckBox1.UseVisualStyleBackColor = True
+        Me.ChkDirectMX.AutoSize = True
+        Me.ChkDirectMX.Checked = My.MySettings.Default.DirectMX
+        Me.ChkDirectMX.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DirectMX", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkDirectMX.Location = New System.Drawing.Point(8, 48)
+        Me.ChkDirectMX.Name = "ChkDirectMX"
+        Me.ChkDirectMX.Size = New System.Drawing.Size(157, 30)
+        Me.ChkDirectMX.TabIndex = 24
+        Me.ChkDirectMX.Text = "Detect server automatically " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "using an MX lookup."
+        Me.ChkDirectMX.UseVisualStyleBackColor = True
         '
         'TabPage3
         '
         Me.TabPage3.Controls.Add(Me.TxtDNSServer)
-        Me.TabPage3.Controls.Add(Me.CheckBox2)
+        Me.TabPage3.Controls.Add(Me.ChkCustomDNS)
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.Padding = New System.Windows.Forms.Padding(3)
@@ -516,17 +516,17 @@ Partial Class PopTester
         Me.TxtDNSServer.TabIndex = 1
         Me.TxtDNSServer.Text = My.MySettings.Default.CustomDNSServer
         '
-        'CheckBox2
+        'ChkCustomDNS
         '
-        Me.CheckBox2.AutoSize = True
-        Me.CheckBox2.Checked = My.MySettings.Default.CustomDNS
-        Me.CheckBox2.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "CustomDNS", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.CheckBox2.Location = New System.Drawing.Point(8, 15)
-        Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.Size = New System.Drawing.Size(122, 17)
-        Me.CheckBox2.TabIndex = 0
-        Me.CheckBox2.Text = "Use this DNS server"
-        Me.CheckBox2.UseVisualStyleBackColor = True
+        Me.ChkCustomDNS.AutoSize = True
+        Me.ChkCustomDNS.Checked = My.MySettings.Default.CustomDNS
+        Me.ChkCustomDNS.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "CustomDNS", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkCustomDNS.Location = New System.Drawing.Point(8, 15)
+        Me.ChkCustomDNS.Name = "ChkCustomDNS"
+        Me.ChkCustomDNS.Size = New System.Drawing.Size(122, 17)
+        Me.ChkCustomDNS.TabIndex = 0
+        Me.ChkCustomDNS.Text = "Use this DNS server"
+        Me.ChkCustomDNS.UseVisualStyleBackColor = True
         '
         'HelpProvider1
         '
@@ -614,10 +614,10 @@ Partial Class PopTester
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents TxtIMAPPort As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents BtnIMAPConnect As System.Windows.Forms.Button
+    Friend WithEvents ChkDirectMX As System.Windows.Forms.CheckBox
     Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
-    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkCustomDNS As System.Windows.Forms.CheckBox
     Friend WithEvents TxtDNSServer As System.Windows.Forms.TextBox
     Friend WithEvents SMTPAuth As System.Windows.Forms.CheckBox
     Friend WithEvents Label8 As System.Windows.Forms.Label

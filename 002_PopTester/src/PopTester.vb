@@ -12,7 +12,7 @@ Public Class PopTester
     ''' </summary>
     Dim RslText As String
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPop3Connect.Click
+    Private Sub BtnPop3Connect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPop3Connect.Click
         Cursor = Cursors.WaitCursor
         RslText = ""
 
@@ -52,7 +52,7 @@ Public Class PopTester
         Cursor = Cursors.Arrow
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSMTPSend.Click
+    Private Sub BtnSMTPSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSMTPSend.Click
         Cursor = Cursors.WaitCursor
         RslText = ""
 
@@ -64,7 +64,7 @@ Public Class PopTester
         port = TxtSmtpPort.Text
         toaddress = TxtSmtpAddress.Text
 
-        ' DirectMX is bound to CheckBox1 with OnPropertyChanged, so it follows the box at click
+        ' DirectMX is bound to ChkDirectMX with OnPropertyChanged, so it follows the box at click
         ' time and replaces the server and port typed on the SMTP tab.
         If My.Settings.DirectMX Then
             Dim MxResolver As New nsoftware.IPWorks.Mx
@@ -160,7 +160,7 @@ Public Class PopTester
     ''' <summary>
     ''' The IMAP test reuses the server, username and password boxes from the POP3 test.
     ''' </summary>
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub BtnIMAPConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnIMAPConnect.Click
         Cursor = Cursors.WaitCursor
         RslText = ""
 
@@ -203,8 +203,8 @@ Public Class PopTester
     ''' <summary>
     ''' With MX lookup on, the server and port come from DNS, so the boxes are locked.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
-        If CheckBox1.Checked = True Then
+    Private Sub ChkDirectMX_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkDirectMX.CheckedChanged
+        If ChkDirectMX.Checked = True Then
             TxtSmtpServer.ReadOnly = True
             TxtSmtpPort.ReadOnly = True
         Else
