@@ -44,11 +44,10 @@ Public Class UsageLog
             ByVal RegisteredCompany As String, _
             ByVal Key As String, _
             ByVal Time As Date)
-        Dim v As String = String.Format("{0}", Version.ToString())
         Dim Data As String = "Usage of: " & _
             Program & _
             ", v" & _
-            v & _
+            Version.ToString() & _
             ", by:" & _
             UserName & _
             ". Registered to:" & _
@@ -59,11 +58,10 @@ Public Class UsageLog
             Key
 
         Dim enc As New System.Text.ASCIIEncoding()
-        Dim TmpData As String = "text=" & Uri.EscapeDataString(Data)
 
         Dim buff() As Byte
 
-        buff = enc.GetBytes(TmpData)
+        buff = enc.GetBytes(Param & "=" & Uri.EscapeDataString(Data))
 
         Dim r As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(URL), System.Net.HttpWebRequest)
         r.Method = "POST"

@@ -22,8 +22,7 @@ Public Class PoptesterFuncs
         ' Connected stays false after a caught connect failure, so the log then ends with the
         ' failure line.
         If nPop.Connected = True Then
-            Dim count As String = nPop.MessageCount
-            sb += "Connection sucessful " & count & " messages on the server."
+            sb += "Connection sucessful " & nPop.MessageCount & " messages on the server."
             nPop.Disconnect()
         End If
         Return sb
@@ -34,7 +33,7 @@ Public Class PoptesterFuncs
         nSmtp.MailServer = Server
         nSmtp.MailPort = Port
         nSmtp.SendTo = MessageTo
-        nSmtp.MessageText = My.Settings.FromMessage & CStr(DateTime.Now) & Environment.NewLine & Environment.NewLine & My.Settings.Copywrite
+        nSmtp.MessageText = My.Settings.FromMessage & DateTime.Now & Environment.NewLine & Environment.NewLine & My.Settings.Copywrite
         nSmtp.Subject = My.Settings.FromSubject
         nSmtp.From = My.Settings.FromAddress
         Try
@@ -69,7 +68,7 @@ Public Class PoptesterFuncs
         nSmtp.User = user
         nSmtp.Password = password
         nSmtp.SendTo = MessageTo
-        nSmtp.MessageText = My.Settings.FromMessage & CStr(DateTime.Now) & Environment.NewLine & Environment.NewLine & My.Settings.Copywrite
+        nSmtp.MessageText = My.Settings.FromMessage & DateTime.Now & Environment.NewLine & Environment.NewLine & My.Settings.Copywrite
         nSmtp.Subject = My.Settings.FromSubject
         nSmtp.From = My.Settings.FromAddress
         Try
@@ -94,7 +93,6 @@ Public Class PoptesterFuncs
     Public Shared Function IMAPTest(ByVal Server As String, ByVal Port As Integer,
                                     ByVal User As String, ByVal Password As String)
         Dim nImap As New nsoftware.IPWorks.Imap
-        Dim count As String = ""
         Dim sb As String = ""
         nImap.MailServer = Server
         nImap.MailPort = Port
@@ -111,8 +109,7 @@ Public Class PoptesterFuncs
         If nImap.Connected = True Then
             ' MessageCount is read only after the INBOX mailbox set above has been examined.
             nImap.ExamineMailbox()
-            count = nImap.MessageCount
-            sb += "Connection sucessful " & count & " messages on the server."
+            sb += "Connection sucessful " & nImap.MessageCount & " messages on the server."
             nImap.Disconnect()
         End If
         Return sb
@@ -200,10 +197,8 @@ Public Class PoptesterFuncs
                                 CopyTo = CopyAddress & "@" & CopyServer
 
                             ElseIf strServer.Length = 3 Then
-                                Dim strTempServer As String
                                 nPos = CopyServer.IndexOf(".") + 1
-                                strTempServer = CopyServer.Substring(nPos)
-                                CopyTo = CopyAddress & "@" & strTempServer
+                                CopyTo = CopyAddress & "@" & CopyServer.Substring(nPos)
 
                             ElseIf strServer.Length = 4 Then
 
@@ -213,10 +208,8 @@ Public Class PoptesterFuncs
 
                         Case 3
 
-                            Dim strTempServer As String
                             Dim nPos As Integer = CopyServer.IndexOf(".") + 1
-                            strTempServer = CopyServer.Substring(nPos)
-                            CopyTo = CopyAddress & "@" & strTempServer
+                            CopyTo = CopyAddress & "@" & CopyServer.Substring(nPos)
 
                         Case Else
 
